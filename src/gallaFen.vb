@@ -516,7 +516,7 @@ Public Module gallaFen
 
 	Function funcStripPath(ByVal str As Object) As String
 		Dim s As String, loc As Integer
-		s = CType(str, String)
+		s = Replace(CType(str, String), "/", "\")
 		Dim zzz As String
 		Do Until InStr(s, "\") = 0
 			zzz = Right(s, Len(s) - InStr(s, "\"))

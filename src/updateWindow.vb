@@ -1,0 +1,3 @@
+Public Class updateWindow
+
+End Class
