@@ -165,6 +165,7 @@ Public Module gallaFen
 			subCancel()
 			Exit Sub
 		End Try
+		If boolCancelDisplayed Then Exit Sub
 		subShowProgress("Reading drive structure, this may take several minutes...")
 		lRunningSize = 0
 		lRunningFiles = 0
@@ -469,7 +470,7 @@ Public Module gallaFen
 	Sub subCancel()
 		If boolCancelDisplayed Then Exit Sub
 		fbackupWindow.Visible = False
-		fbackupWindow.Dispose()
+		' Not disposed: under Mono a dialog disposed inside its own ShowDialog keeps it from returning.
 		If ftp.IsConnected Then ftp.Disconnect()
 		boolCancelDisplayed = True
 		subLog("Backup Cancelled")

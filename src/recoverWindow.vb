@@ -229,6 +229,7 @@ Public Class recoverWindow
                 Exit Sub
             End Try
             If zipFile <> datadir & zipName Then
+                subSafeDelete(datadir & zipName)
                 System.IO.File.Move(zipFile, datadir & zipName)
             End If
             zip = New MoleZip.ZipFile

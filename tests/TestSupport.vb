@@ -121,7 +121,6 @@ Public Class Answerer
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 f.Close()
             ElseIf TypeOf f Is existDialog Then
-                handled.Add(f)
                 Dim sAnswer As String = ExistAnswer(DirectCast(f, existDialog).Label2.Text)
                 f.Controls.OfType(Of Button).First(Function(b) CStr(b.Tag) = sAnswer).PerformClick()
             ElseIf OnWindow IsNot Nothing AndAlso f.Modal Then
