@@ -11,17 +11,21 @@ Public Class mainForm
         TrayIcon.Visible = True
         Dim oRegKey As Microsoft.Win32.RegistryKey
         oRegKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Settings")
-        If oRegKey Is Nothing Then
-            ' First run: the settings window leads on to the scheduler by itself.
-            Dim fsettingsWindow As New settingsWindow
-            fsettingsWindow.Tag = "setup"
-            fsettingsWindow.ShowDialog()
-        Else
+        If oRegKey IsNot Nothing Then
             username = oRegKey.GetValue("serverUser", "")
             password = SimpleCrypt(oRegKey.GetValue("serverPass", ""))
             encryptionPassword = SimpleCrypt(oRegKey.GetValue("encryptionPass", ""))
         End If
         subShowLastBackup()
+    End Sub
+
+    Private Sub mainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' First run, with no settings saved yet: the settings window leads on to the scheduler by itself.
+        If Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Settings") Is Nothing Then
+            Dim fsettingsWindow As New settingsWindow
+            fsettingsWindow.Tag = "setup"
+            subShowDialog(fsettingsWindow)
+        End If
     End Sub
 
     Sub subShowLastBackup()
@@ -47,29 +51,38 @@ Public Class mainForm
         sLastAutoBackup = Now.ToString("g")
         Timer1.Enabled = False
         boolUserStarted = False
-        startBackup()
+        subBackup()
         Timer1.Enabled = True
+    End Sub
+
+    ' The backup window and the dialogs end with Hide, which under Mono leaves the main window
+    ' disabled after their ShowDialog.
+    Private Sub subBackup()
+        startBackup()
+        Me.Enabled = True
         subShowLastBackup()
+    End Sub
+
+    Private Sub subShowDialog(ByVal fDialog As Form)
+        fDialog.ShowDialog()
+        Me.Enabled = True
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         boolUserStarted = True
-        startBackup()
-        subShowLastBackup()
+        subBackup()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim frecoverWindow As New recoverWindow
-        frecoverWindow.ShowDialog()
+        subShowDialog(New recoverWindow)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim fsettingsWindow As New settingsWindow
-        fsettingsWindow.ShowDialog()
+        subShowDialog(New settingsWindow)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        fschedulerWindow.ShowDialog()
+        subShowDialog(fschedulerWindow)
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click

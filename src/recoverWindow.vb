@@ -372,7 +372,7 @@ Public Class recoverWindow
         Next
         Select Case MsgBox("The selected files were recovered. Would you like to recover more files?", MsgBoxStyle.YesNo, "GallaFen Recovery Wizard")
             Case MsgBoxResult.Yes
-
+                Call Button12_Click(Me, Nothing) 'Back to the folders: the blocks recovered from are deleted
             Case MsgBoxResult.No
                 Me.Hide()
         End Select

@@ -117,8 +117,6 @@ Public Class schedulerWindow
     End Sub
 
     Private Sub schedulerWindow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Width = 416
-        Me.Height = 392
         Dim ws As Microsoft.Win32.RegistryKey
         Dim sVal As String, iCount As Integer = 0
         ' Stops radioDaily_CheckedChanged from overwriting the days just read when a mode radio is

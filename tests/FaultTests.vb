@@ -47,14 +47,48 @@ Public Class BackupFaultTests
     End Sub
 
     <Fact>
+    Public Sub HideInSysTrayLetsTheBackupFinish()
+        MakeAccount("ann", "server-pw")
+        SaveSettings({MakeFolder("docs", "a.txt")}, "ann", "server-pw", "secret-key")
+        Dim hider As New Timer With {.Interval = 20}
+        AddHandler hider.Tick, Sub()
+                                   If Not boolInBackup Then Exit Sub
+                                   hider.Stop()
+                                   fbackupWindow.Button2.PerformClick()
+                               End Sub
+        hider.Start()
+        Assert.True(BackUpNow().Enabled)
+        Assert.False(hider.Enabled)
+        Assert.Single(BackupDirs("ann"))
+        Assert.True(TrayIcon.Visible)
+    End Sub
+
+    <Fact>
     Public Sub CancelBackupStopsIt()
         MakeAccount("ann", "server-pw")
         SaveSettings({MakeFolder("docs", "a.txt")}, "ann", "server-pw", "secret-key")
         answerer.OnWindow = Sub(f) DirectCast(f, backupWindow).Button1.PerformClick()
-        BackUpNow()
+        Assert.True(BackUpNow().Enabled)
         Assert.Equal({"Your backup was cancelled"}, answerer.Messages)
         Assert.Empty(BackupDirs("ann"))
         Assert.False(fbackupWindow.Visible)
+    End Sub
+End Class
+
+Public Class MainWindowTests
+    Inherits GallaFenTest
+
+    <Fact>
+    Public Sub ClosingTheMainWindowHidesItAndExitEndsTheProgram()
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Settings")
+        Dim f As mainForm = StartMainForm()
+        f.Close()
+        Assert.False(f.Visible)
+        Assert.False(f.IsDisposed)
+        f.Show()
+        f.Button5.PerformClick()
+        Assert.True(f.IsDisposed)
+        Assert.False(TrayIcon.Visible)
     End Sub
 End Class
 

@@ -38,9 +38,10 @@ Public Class JobTests
                                 End If
                             End Sub
 
-        StartMainForm()
+        Dim main As mainForm = StartMainForm()
 
         Assert.Equal({"settings:setup:True", "scheduler:setup:True"}, opened)
+        Assert.True(main.Enabled)
         Assert.NotNull(Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Scheduler"))
     End Sub
 
@@ -122,6 +123,7 @@ Public Class JobTests
                             End Sub
         f.Button4.PerformClick()
 
+        Assert.True(f.Enabled)
         Dim ws As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Scheduler")
         Assert.Equal("True", ws.GetValue("Monday"))
         Assert.Equal("False", ws.GetValue("Thursday"))

@@ -20,7 +20,7 @@ Public MustInherit Class GallaFenTest
             subSafeDelete(DataDir & sFile)
         Next
         username = "" : password = "" : encryptionPassword = ""
-        boolInBackup = False : boolCancelBackup = False
+        boolInBackup = False : boolCancelBackup = False : osexit = False
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
