@@ -79,13 +79,14 @@ Public Class MainWindowTests
     Inherits GallaFenTest
 
     <Fact>
-    Public Sub ClosingTheMainWindowHidesItAndExitEndsTheProgram()
+    Public Sub ClosingTheMainWindowHidesItToTheTrayAndExitEndsTheProgram()
         Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Settings")
         Dim f As mainForm = StartMainForm()
         f.Close()
         Assert.False(f.Visible)
         Assert.False(f.IsDisposed)
-        f.Show()
+        GetType(NotifyIcon).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(TrayIcon, {EventArgs.Empty})
+        Assert.True(f.Visible)
         f.Button5.PerformClick()
         Assert.True(f.IsDisposed)
         Assert.False(TrayIcon.Visible)
