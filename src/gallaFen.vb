@@ -202,6 +202,7 @@ Public Module gallaFen
 		ftp.Password = password
 		If username = "" Or password = "" Then
 			MsgBox("You must first set a server username and password in the Settings window. If you are having difficulty, please contact GallaFen support at http://support.example/gallafen/")
+			subCancel()
 			Exit Sub
 		End If
 		ftp.Connect()

@@ -2,8 +2,6 @@
 ' ZipFile and ZipFileClass are a COM-style pair, so that each can be created with New and held in a
 ' variable of the other type. The zip work is handed on to the framework's System.IO.Compression;
 ' the archive is opened for each call and closed again, so Close only forgets the file.
-Imports System.IO.Compression
-Imports System.Runtime.InteropServices
 
 Namespace MoleZip
     <ComImport(), Guid("6B2F3C1E-5D4A-4E8B-9C7D-2A1F0E3B4C5D"), CoClass(GetType(ZipFileClass))>

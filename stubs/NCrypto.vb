@@ -1,7 +1,6 @@
 ' Stand-in for the NCrypto10 COM encryption component, which can't be had here.
 ' EncryptFile and DecryptFile work on a file in place with the framework's AES: the key comes from
 ' the password and a random salt, and a check value stored beside the salt tells a wrong password.
-Imports System.Security.Cryptography
 
 Namespace NCrypto10
     Public Interface NCrypto

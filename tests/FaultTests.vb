@@ -37,6 +37,14 @@ Public Class BackupFaultTests
     End Sub
 
     <Fact>
+    Public Sub BackupWithoutServerUserStopsWithItsMessage()
+        SaveSettings({MakeFolder("docs", "a.txt")}, "", "", "secret-key")
+        BackUpNow()
+        Assert.StartsWith("You must first set a server username and password", answerer.Messages.First())
+        Assert.False(fbackupWindow.Visible)
+    End Sub
+
+    <Fact>
     Public Sub BackupRefusedByTheServerStopsWithItsMessage()
         MakeAccount("ann", "server-pw")
         SaveSettings({MakeFolder("docs", "a.txt")}, "ann", "wrong-pw", "secret-key")
