@@ -471,11 +471,13 @@ Public Class schedulerWindow
         ' With no time field focused yet, the arrows change the hour.
         If strFocus = "" Then strFocus = "Hour"
         If inroutine Then Exit Sub
+        ' A click on an arrow raises Scroll twice: first as SmallDecrement (up arrow) or
+        ' SmallIncrement (down arrow), then as EndScroll. Only the first steps the field, once.
+        If e.Type <> ScrollEventType.SmallDecrement And e.Type <> ScrollEventType.SmallIncrement Then Exit Sub
         Select Case strFocus
             Case "Hour"
-                ' The bar is put back to 0 after each step. The up arrow then leaves Value at 0
-                ' and raises the field, and the down arrow moves it to 1 and lowers the field.
-                If VScrollBar1.Value = 0 Then
+                ' The up arrow raises the field, and the down arrow lowers it.
+                If e.Type = ScrollEventType.SmallDecrement Then
                     ' Str puts a space before non-negative numbers, and Right keeps two
                     ' characters, so 9+1 gives " 10" then "10", and 8+1 gives " 9". Values clamp
                     ' rather than wrap: 12 up stays 12, and 1 down becomes "01".
@@ -486,7 +488,7 @@ Public Class schedulerWindow
                 If Val(textHour.Text) > 12 Then textHour.Text = "12"
                 If Val(textHour.Text) < 1 Then textHour.Text = "01"
             Case "Minute"
-                If VScrollBar1.Value = 0 Then
+                If e.Type = ScrollEventType.SmallDecrement Then
                     textMinute.Text = Microsoft.VisualBasic.Right("00" & Str(Val(textMinute.Text) + 1), 2)
                 Else
                     ' A negative result has no leading space, so 0-1 gives "-1", which the next
@@ -496,7 +498,7 @@ Public Class schedulerWindow
                 If Val(Trim(textMinute.Text)) > 59 Then textMinute.Text = "59"
                 If Val(Trim(textMinute.Text)) < 0 Then textMinute.Text = "00"
             Case "AMPM"
-                If VScrollBar1.Value = 0 Then
+                If e.Type = ScrollEventType.SmallDecrement Then
                     textAMPM.Text = "AM"
                 Else
                     textAMPM.Text = "PM"

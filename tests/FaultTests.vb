@@ -253,3 +253,43 @@ Public Class SettingsFaultTests
         Assert.Equal("secret-key", encryptionPassword)
     End Sub
 End Class
+
+Public Class SchedulerFaultTests
+    Inherits GallaFenTest
+
+    ' Clicks an arrow of the scroll bar as the mouse does: pressed and let go over it.
+    Private Shared Sub ClickArrow(ByVal bar As VScrollBar, ByVal bUp As Boolean)
+        Dim args As New MouseEventArgs(MouseButtons.Left, 1, bar.Width \ 2, If(bUp, 2, bar.Height - 3), 0)
+        For Each sName As String In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(sName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, {args})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub EachArrowClickStepsTheFocusedFieldOnceInItsDirection()
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Settings")
+        Dim f As mainForm = StartMainForm()
+        Dim shown As New List(Of String)
+        answerer.OnWindow = Sub(form)
+                                Dim w As schedulerWindow = DirectCast(form, schedulerWindow)
+                                w.radioDaily.Checked = True
+                                w.textHour.Focus()
+                                w.textHour.Text = "03"
+                                w.textMinute.Focus()
+                                w.textMinute.Text = "53"
+                                For Each bUp As Boolean In {True, False, False}
+                                    ClickArrow(w.VScrollBar1, bUp)
+                                    shown.Add(w.textMinute.Text)
+                                Next
+                                w.textAMPM.Focus()
+                                ClickArrow(w.VScrollBar1, False)
+                                shown.Add(w.textAMPM.Text)
+                                w.Button1.PerformClick()
+                            End Sub
+        f.Button4.PerformClick()
+
+        Assert.Equal({"54", "53", "52", "PM"}, shown)
+        Dim ws As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Scheduler")
+        Assert.Equal(New Date(1, 1, 1, 15, 52, 0).ToShortTimeString, ws.GetValue("backupTime"))
+    End Sub
+End Class
