@@ -60,8 +60,6 @@ Public Module gallaFen
 	Public mzip As MoleZip.ZipFile
 
 	Sub startBackup()
-		logFile = FreeFile()
-		FileOpen(logFile, DataDir & "backuplog.txt", OpenMode.Output)
 		If fbackupWindow.Visible = False Then
 			fbackupWindow = New backupWindow
 		End If
@@ -69,6 +67,8 @@ Public Module gallaFen
 			fbackupWindow.Focus()
 			Exit Sub
 		End If
+		logFile = FreeFile()
+		FileOpen(logFile, DataDir & "backuplog.txt", OpenMode.Output)
 		boolCancelBackup = False
 		boolCancelDisplayed = False
 		boolStartBackup = True
@@ -102,6 +102,9 @@ Public Module gallaFen
 		mzip = New MoleZip.ZipFile
 
 		regKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Settings", True)
+		boolExcludeTMP = False
+		boolExcludeWordTemp = False
+		boolExcludeWindowsDir = False
 		If regKey.GetValue("excludeTMP") = "True" Then
 			boolExcludeTMP = True
 		End If
@@ -247,12 +250,21 @@ Public Module gallaFen
 							File.Move(sNewFile, DataDir & strBackupBlockFile & ".ENC")
 						Catch e As Exception
 							subLog("ERROR: crypt.EncryptFile: " & e.Message)
+							MsgBox("Could not encrypt " & strBackupBlockFile & ": " & e.Message, MsgBoxStyle.Critical, "GallaFen Encryption Engine")
+							boolCancelBackup = True
+							subCancel()
+							Exit For
 						End Try
 
 					End If
 					subShowProgress("Uploading block #" & BlockCount.ToString & " to server...")
 					subCheckConnection(ftp)
-					ftp.PutFile(DataDir & strBackupBlockFile & ".ENC", strBackupBlockFile & ".ENC")
+					If boolEncryptionEnabled = False Then
+						ftp.PutFile(DataDir & strBackupBlockFile & ".ENC", strBackupBlockFile & ".ENC")
+					Else
+						ftp.PutFile(DataDir & strBackupBlockFile, strBackupBlockFile)
+					End If
+					subSafeDelete(DataDir & strBackupBlockFile)
 					subSafeDelete(DataDir & strBackupBlockFile & ".ENC")
 					If ourCount = treetemp.GetNodeCount(False) Then
 						Exit For
@@ -263,6 +275,7 @@ Public Module gallaFen
 				WriteLine(FileNum, curzip, strBackupBlockFile)
 				subSafeDelete(DataDir & strBackupBlockFile)
 				startZip(mzip, DataDir & strBackupBlockFile)
+				filesize = 0
 			Else
 				If File.Exists(curzip) Then
 					filesize = filesize + FileLen(curzip)
@@ -282,6 +295,10 @@ Public Module gallaFen
 									File.Move(sNewFile, DataDir & strBackupBlockFile & ".ENC")
 								Catch e As Exception
 									subLog("ERROR: Overstuff: crypt.EncryptFile(): " & e.Message)
+									MsgBox("Could not encrypt " & strBackupBlockFile & ": " & e.Message, MsgBoxStyle.Critical, "GallaFen Encryption Engine")
+									boolCancelBackup = True
+									subCancel()
+									Exit For
 								End Try
 							End If
 							subShowProgress("Uploading block #" & BlockCount.ToString & " to server...")
@@ -320,12 +337,13 @@ Public Module gallaFen
 			FileNum = FreeFile()
 			FileOpen(FileNum, DataDir & "backupinfo.tmp", OpenMode.Output)
 			WriteLine(FileNum, username)
-			WriteLine(FileNum, password)
+			WriteLine(FileNum, "")
 			WriteLine(FileNum, BlockCount)
 			WriteLine(FileNum, Date.Now.ToShortTimeString)
 			WriteLine(FileNum, Date.Now.ToShortDateString)
 			FileClose(FileNum)
 			ftp.PutFile(DataDir & "backupinfo.tmp", "backupinfo.tmp")
+			subSafeDelete(DataDir & "backupinfo.tmp")
 		End If
 		ftp.Disconnect()
 		mzip.Close()
@@ -366,7 +384,7 @@ Public Module gallaFen
 				' Exclude unwanted files.
 				If boolExcludeTMP = True And InStr(f_MyFileName.ToUpper, ".TMP") > 0 Then
 					subLog("Excluded file: " & f_MyFileName)
-				ElseIf boolExcludeWordTemp = True And InStr(f_MyFileName.ToUpper, "TEMP") > 0 Then
+				ElseIf boolExcludeWordTemp = True And System.Text.RegularExpressions.Regex.IsMatch(f_MyFileName.ToUpper, "\bTEMP\b") Then
 					subLog("Excluded file: " & f_MyFileName)
 				Else
 					If InStr(f_MyFileName.ToUpper, "NTUSER.DAT") > 0 Then
@@ -419,7 +437,7 @@ Public Module gallaFen
 				' Exclude unwanted files.
 				If boolExcludeTMP = True And InStr(f_MyFileName.ToUpper, ".TMP") > 0 Then
 					' do nothing
-				ElseIf boolExcludeWordTemp = True And InStr(f_MyFileName.ToUpper, "TEMP") > 0 Then
+				ElseIf boolExcludeWordTemp = True And System.Text.RegularExpressions.Regex.IsMatch(f_MyFileName.ToUpper, "\bTEMP\b") Then
 					' do nothing
 				Else
 					If InStr(f_MyFileName.ToUpper, "NTUSER.DAT") > 0 Then

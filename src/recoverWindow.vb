@@ -91,6 +91,7 @@ Public Class recoverWindow
         fileData = FreeFile()
         FileOpen(fileData, datadir & textUser.Text & ".tmp", OpenMode.Input)
         Do Until EOF(fileData)
+            If x > UBound(sBackups) Then ReDim Preserve sBackups(x + 30)
             sBackups(x).sDate = LineInput(fileData)
             sBackups(x).sTime = LineInput(fileData)
             sBackups(x).spath = LineInput(fileData)
@@ -232,6 +233,7 @@ Public Class recoverWindow
                 subSafeDelete(datadir & zipName)
                 System.IO.File.Move(zipFile, datadir & zipName)
             End If
+            If y > 0 Then zip.Close()
             zip = New MoleZip.ZipFile
             zip.Open(datadir & zipName, False)
             Un(y) = zip.Enumerate
@@ -314,7 +316,7 @@ Public Class recoverWindow
                 If dialogDirs.SelectedPath = "" Then
                     dialogDirs.RootFolder = Environment.SpecialFolder.MyComputer
                     dialogDirs.Description = "Select the folder to recover to"
-                    dialogDirs.ShowDialog()
+                    If dialogDirs.ShowDialog() <> DialogResult.OK Then Exit Sub
                     sDir = dialogDirs.SelectedPath & "\"
                 End If
             End If
@@ -348,10 +350,12 @@ Public Class recoverWindow
                             sAnswer = "RENAMEALL"
                             Call subUnpack(sDir, sFileDest, sFileDest & ".recovered", zip)
                         Case "OVERWRITE"
+                            subSafeDelete(sFileDest & ".old")
                             System.IO.File.Move(sFileDest, sFileDest & ".old")
                             Call subUnpack(sDir, sFileDest, sFileDest, zip)
                         Case "OVERWRITEALL"
                             sAnswer = "OVERWRITEALL"
+                            subSafeDelete(sFileDest & ".old")
                             System.IO.File.Move(sFileDest, sFileDest & ".old")
                             Call subUnpack(sDir, sFileDest, sFileDest, zip)
                     End Select
@@ -362,6 +366,7 @@ Public Class recoverWindow
                         Case "RENAMEALL"
                             Call subUnpack(sDir, sFileDest, sFileDest & ".recovered", zip)
                         Case "OVERWRITEALL"
+                            subSafeDelete(sFileDest & ".old")
                             System.IO.File.Move(sFileDest, sFileDest & ".old")
                             Call subUnpack(sDir, sFileDest, sFileDest, zip)
                     End Select
@@ -370,6 +375,10 @@ Public Class recoverWindow
                 Call subUnpack(sDir, sFileDest, sFileDest, zip)
             End If
         Next
+        If sClosedZip <> "" Then
+            zip.Close()
+            subSafeDelete(datadir & sClosedZip)
+        End If
         Select Case MsgBox("The selected files were recovered. Would you like to recover more files?", MsgBoxStyle.YesNo, "GallaFen Recovery Wizard")
             Case MsgBoxResult.Yes
                 Call Button12_Click(Me, Nothing) 'Back to the folders: the blocks recovered from are deleted

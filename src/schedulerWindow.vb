@@ -197,15 +197,16 @@ Public Class schedulerWindow
                 CheckBox7.Checked = False
             End If
             tBackupTime = ws.GetValue("backupTime", "")
+            ws.Close()
         Catch
         End Try
-        ' Converts to a 12-hour display, so 14:05 shows as "2", "5", "PM". Minutes are not
-        ' zero-padded here.
-        If tBackupTime.Hour > 12 Then
-            textHour.Text = Trim(Str(tBackupTime.Hour - 12))
+        ' Converts to a 12-hour display, so 14:05 shows as "2", "5", "PM", noon as 12 PM and
+        ' midnight as 12 AM. Minutes are not zero-padded here.
+        If tBackupTime.Hour >= 12 Then
+            textHour.Text = Trim(Str((tBackupTime.Hour + 11) Mod 12 + 1))
             textAMPM.Text = "PM"
         Else
-            textHour.Text = Trim(Str(tBackupTime.Hour))
+            textHour.Text = Trim(Str((tBackupTime.Hour + 11) Mod 12 + 1))
             textAMPM.Text = "AM"
         End If
         textMinute.Text = tBackupTime.Minute.ToString
@@ -395,9 +396,13 @@ Public Class schedulerWindow
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Builds text like "10:30AM". CDate throws on text it cannot parse, before the registry is
+        ' Builds text like "10:30AM". Text that is no time is refused before the registry is
         ' opened, so nothing is saved in that case.
         backuptime = textHour.Text & ":" & textMinute.Text & textAMPM.Text
+        If Not IsDate(backuptime) Then
+            MsgBox("Please enter a valid time.", MsgBoxStyle.Exclamation, "GallaFen")
+            Exit Sub
+        End If
         tBackupTime = CDate(backuptime)
         Dim ws As Microsoft.Win32.RegistryKey
         Dim sVal As String

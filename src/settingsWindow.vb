@@ -136,11 +136,12 @@ Public Class settingsWindow
         End If
 
         encryptionPassword = SimpleCrypt(oRegKey.GetValue("encryptionPass", ""))
+        oRegKey.Close()
         Button1.Enabled = False
     End Sub
     Public Sub treeDirs_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles treeDirs.AfterCheck
         If Not (bIgnore) Then
-            CheckNodes(treeDirs, e.Node, True)
+            CheckNodes(treeDirs, e.Node, e.Node.Checked)
         End If
     End Sub
     Public Sub CheckNodes(ByVal MyTreeView As TreeView, ByVal Node As TreeNode, ByVal bChecked As Boolean)
@@ -154,7 +155,6 @@ Public Class settingsWindow
             For i = 0 To Node.Nodes.Count - 1
                 bIgnore = True
                 Node.Nodes(i).Checked = bChecked
-                MsgBox(Node.Nodes(i).Text)
                 bIgnore = False
                 CheckSubNodes(MyTreeView, Node.Nodes(i), bChecked)
             Next i
@@ -228,7 +228,7 @@ Public Class settingsWindow
         Node.ExpandAll()
         If Node.GetNodeCount(True) > 0 Then
             For Each SubNode As TreeNode In Node.Nodes
-                SubNode.Checked = True
+                SubNode.Checked = bChecked
             Next
         End If
     End Sub
@@ -292,6 +292,7 @@ Public Class settingsWindow
                 workarray(0) = FileNum
                 FileClose(workarray)
             Catch err As Exception
+                FileClose(FileNum)
                 MsgBox("Warning: Could not write configuration file!" & Chr(13) & err.ToString, 16, "GallaFen Critical")
             End Try
             lRunningSize = 0
@@ -300,9 +301,9 @@ Public Class settingsWindow
             If radioAllData.Checked = True Then
                 Dim i As Integer
                 For i = 0 To treeDrives.CheckedItems.Count - 1
-                    Node3 = New System.Windows.Forms.TreeNode(CStr(treeDrives.CheckedItems(i) & "\"))
+                    Node3 = New System.Windows.Forms.TreeNode(Microsoft.VisualBasic.Left(CStr(treeDrives.CheckedItems(i)), 2) & "\")
                     treetemp.Nodes.Add(Node3)
-                    FILLTreeV2(CStr(treeDrives.CheckedItems(i) & "\"))
+                    FILLTreeV2(Microsoft.VisualBasic.Left(CStr(treeDrives.CheckedItems(i)), 2) & "\")
                 Next
             Else
                 Dim i As Integer
@@ -327,6 +328,7 @@ Public Class settingsWindow
         oRegKey.SetValue("encryptionPass", SimpleCrypt(encryptionPassword))
         oRegKey.SetValue("runningsize", lRunningSize)
         oRegKey.SetValue("runningfiles", lRunningFiles)
+        oRegKey.Close()
 
         username = textUser.Text
         password = textPass.Text

@@ -55,6 +55,52 @@ Public Class BackupFaultTests
     End Sub
 
     <Fact>
+    Public Sub BackupWithEncryptionOffUploadsThePlainBlocks()
+        MakeAccount("ann", "server-pw")
+        SaveSettings({MakeFolder("docs", "a.txt")}, "ann", "server-pw", "secret-key")
+        Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Settings", True).SetValue("enableEncryption", "False")
+        BackUpNow()
+        Dim block() As Byte = File.ReadAllBytes(Path.Combine(BackupDirs("ann").Single(), "DHBLOCK1.ZIP"))
+        Assert.Equal("PK", Text.Encoding.ASCII.GetString(block, 0, 2))
+    End Sub
+
+    <Fact>
+    Public Sub BlockThatCannotBeEncryptedEndsTheBackup()
+        MakeAccount("ann", "server-pw")
+        SaveSettings({MakeFolder("docs", "a.txt")}, "ann", "server-pw", "secret-key")
+        ' The old encrypted block can't be deleted, so the new one can't take its place.
+        Dim sOldBlock As String = DataDir & "DHBLOCK1.ZIP.ENC"
+        Directory.CreateDirectory(sOldBlock)
+        Try
+            BackUpNow()
+        Finally
+            Directory.Delete(sOldBlock)
+        End Try
+        Assert.StartsWith("Could not encrypt DHBLOCK1.ZIP", answerer.Messages.First())
+        Assert.Equal("Your backup was cancelled", answerer.Messages.Last())
+        Assert.Empty(BackupDirs("ann"))
+    End Sub
+
+    <Fact>
+    Public Sub ExclusionsLeaveOutWhatTheyNameAsLastSaved()
+        MakeAccount("ann", "server-pw")
+        SaveSettings({MakeFolder("docs", "templates/a.txt", "temp/b.txt", "c.tmp")}, "ann", "server-pw", "secret-key")
+        BackUpNow()
+        Dim sLog() As String = File.ReadAllLines(DataDir & "backuplog.txt")
+        Assert.Contains(sLog, Function(s) s.StartsWith("""Added:") And s.EndsWith("/templates/a.txt"""))
+        Assert.Contains(sLog, Function(s) s.StartsWith("""Excluded file:") And s.EndsWith("/temp/b.txt"""))
+        Assert.Contains(sLog, Function(s) s.StartsWith("""Excluded file:") And s.EndsWith("/c.tmp"""))
+
+        Dim w As New settingsWindow
+        w.Show()
+        w.checkExcludeTMP.Checked = False
+        w.Button6.PerformClick()
+        BackUpNow()
+        sLog = File.ReadAllLines(DataDir & "backuplog.txt")
+        Assert.Contains(sLog, Function(s) s.StartsWith("""Added:") And s.EndsWith("/c.tmp"""))
+    End Sub
+
+    <Fact>
     Public Sub HideInSysTrayLetsTheBackupFinish()
         MakeAccount("ann", "server-pw")
         SaveSettings({MakeFolder("docs", "a.txt")}, "ann", "server-pw", "secret-key")
@@ -153,6 +199,36 @@ Public Class RecoveryFaultTests
     End Sub
 
     <Fact>
+    Public Sub MoreThanThirtyOneBackupsAreListedAndRecoveredFrom()
+        Dim sFirst As String = BackupDirs("ann")(0)
+        For i As Integer = 2 To 32
+            Dim sCopy As String = Path.Combine(sServer, "ann", "backup" & i.ToString("0000"))
+            Directory.CreateDirectory(sCopy)
+            For Each sFile As String In Directory.GetFiles(sFirst)
+                File.Copy(sFile, Path.Combine(sCopy, Path.GetFileName(sFile)))
+            Next
+        Next
+        Dim w As recoverWindow = RecoverToFileList("ann", "server-pw", 31)
+        Assert.Equal(32, w.ListBox1.Items.Count)
+        Assert.Equal(3, w.listFiles.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub CancellingTheChoiceOfFolderRecoversNothing()
+        Dim iDialogs As Integer = 0
+        answerer.OnWindow = Sub(f)
+                                iDialogs += 1
+                                f.Close()
+                            End Sub
+        Dim w As recoverWindow = RecoverToFileList("ann", "server-pw", 0)
+        w.checkOriginal.Checked = False
+        w.Button13.PerformClick()
+        w.Button9.PerformClick()
+        Assert.Equal(1, iDialogs)
+        Assert.Empty(answerer.Messages)
+    End Sub
+
+    <Fact>
     Public Sub GoingBackAndChoosingTheSameFolderAgainListsItsFilesAgain()
         Dim w As recoverWindow = RecoverToFileList("ann", "server-pw", 0)
         w.Button12.PerformClick()
@@ -166,6 +242,7 @@ Public Class RecoveryFaultTests
         For Each sName As String In {"a.txt", "b.txt", "c.txt"}
             File.WriteAllText(Path.Combine(sWork, "docs", sName), "local " & sName)
         Next
+        File.WriteAllText(Path.Combine(sWork, "docs", "c.txt.old"), "left by an earlier recovery")
         answerer.ExistAnswer = Function(sFile) If(sFile.EndsWith("a.txt"), "SKIP", If(sFile.EndsWith("b.txt"), "RENAME", "OVERWRITE"))
 
         Dim w As recoverWindow = RecoverToFileList("ann", "server-pw", 0)
@@ -256,6 +333,32 @@ End Class
 
 Public Class SchedulerFaultTests
     Inherits GallaFenTest
+
+    Private Shared Function SavedTime() As Object
+        Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Scheduler").GetValue("backupTime")
+    End Function
+
+    <Fact>
+    Public Sub NoonAndMidnightShowAsTwelveAndTextThatIsNoTimeIsRefused()
+        Dim sNoon As String = New Date(1, 1, 1, 12, 30, 0).ToShortTimeString
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Scheduler").SetValue("backupTime", sNoon)
+        Dim w As New schedulerWindow
+        w.Show()
+        Assert.Equal({"12", "30", "PM"}, {w.textHour.Text, w.textMinute.Text, w.textAMPM.Text})
+        w.Button1.PerformClick()
+        Assert.Equal(sNoon, SavedTime())
+
+        Dim sMidnight As String = New Date(1, 1, 1, 0, 5, 0).ToShortTimeString
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Scheduler").SetValue("backupTime", sMidnight)
+        Dim w2 As New schedulerWindow
+        w2.Show()
+        Assert.Equal({"12", "5", "AM"}, {w2.textHour.Text, w2.textMinute.Text, w2.textAMPM.Text})
+        w2.textHour.Text = "25"
+        w2.Button1.PerformClick()
+        Assert.Equal({"Please enter a valid time."}, answerer.Messages)
+        Assert.True(w2.Visible)
+        Assert.Equal(sMidnight, SavedTime())
+    End Sub
 
     ' Clicks an arrow of the scroll bar as the mouse does: pressed and let go over it.
     Private Shared Sub ClickArrow(ByVal bar As VScrollBar, ByVal bUp As Boolean)

@@ -150,6 +150,8 @@ Public Class JobTests
         Assert.Equal({"DHBLOCK1.ZIP.ENC", "DHBLOCK2.ZIP.ENC", "backupinfo.tmp", "dirtree.tmp"}, sFiles)
         Dim block() As Byte = File.ReadAllBytes(Path.Combine(BackupDirs("ann")(0), "DHBLOCK1.ZIP.ENC"))
         Assert.NotEqual("PK", Text.Encoding.ASCII.GetString(block, 0, 2))
+        Assert.DoesNotContain("server-pw", File.ReadAllText(Path.Combine(BackupDirs("ann")(0), "backupinfo.tmp")))
+        Assert.False(File.Exists(DataDir & "backupinfo.tmp"))
         Assert.Contains(Date.Now.ToShortDateString, f.labelLastBackup.Text)
         Assert.False(fbackupWindow.Visible)
     End Sub
