@@ -202,11 +202,10 @@ Public Class schedulerWindow
         End Try
         ' Converts to a 12-hour display, so 14:05 shows as "2", "5", "PM", noon as 12 PM and
         ' midnight as 12 AM. Minutes are not zero-padded here.
+        textHour.Text = Trim(Str((tBackupTime.Hour + 11) Mod 12 + 1))
         If tBackupTime.Hour >= 12 Then
-            textHour.Text = Trim(Str((tBackupTime.Hour + 11) Mod 12 + 1))
             textAMPM.Text = "PM"
         Else
-            textHour.Text = Trim(Str((tBackupTime.Hour + 11) Mod 12 + 1))
             textAMPM.Text = "AM"
         End If
         textMinute.Text = tBackupTime.Minute.ToString
