@@ -43,7 +43,6 @@ Public Module gallaFen
 	Public fbackupWindow As New backupWindow
 	Public perm As permissions
 	Private regKey As RegistryKey
-	Private keyValue As String
 	Public osexit As Boolean = False
 	Public treetemp As New TreeView
 	Public crypt As NCrypto10.NCrypto = New NCrypto10.NCryptoClass
@@ -83,17 +82,13 @@ Public Module gallaFen
 		iMaxDirs = 1000
 		iMaxFiles = 10000
 
-		Dim thread(100) As Threading.Thread
-		Dim boolXML, boolEncryptionEnabled As Boolean
-		Dim curzip, strEmsg, lastBackupTime, strRegKey, strBackupBlockFile As String
+		Dim boolXML, boolEncryptionDisabled As Boolean
+		Dim curzip, strBackupBlockFile As String
 		Dim strDirs(iMaxDirs) As String
-		Dim strFiles(200) As String
 		Dim strDrives(150) As String
 		Dim filesize As Long
-		Dim BlockCount, FileCount, ourCount, DirCount, OverStuffCount As Integer
-		Dim FileNum, DirNum, Dirfnum As Integer
-		Dim fld As DirectoryInfo
-		Dim fil As FileInfo
+		Dim BlockCount, FileCount, ourCount, OverStuffCount As Integer
+		Dim FileNum As Integer
 
 		System.Array.Clear(strDrives, 0, MAXDIRS - 400)
 		System.Array.Clear(strDirs, 0, iMaxDirs)
@@ -115,7 +110,7 @@ Public Module gallaFen
 			boolExcludeWindowsDir = True
 		End If
 		If regKey.GetValue("enableEncryption") = "False" Then
-			boolEncryptionEnabled = "True"
+			boolEncryptionDisabled = True
 		End If
 		encryptionPassword = SimpleCrypt(regKey.GetValue("encryptionPass", ""))
 		subShowProgress("Reading configuration files...")
@@ -194,7 +189,6 @@ Public Module gallaFen
 		subShowProgress("Structure read is complete, moving on...")
 		'if we selected to start the backup then get to it
 		boolStartBackup = False
-		Dim stdout As Stream = Console.OpenStandardOutput
 		fbackupWindow.progressBar1.Maximum = treetemp.GetNodeCount(False) - 1
 
 		'make a connection to the backup site
@@ -241,7 +235,7 @@ Public Module gallaFen
 					'-------------------------------------
 					subSafeDelete(DataDir & strBackupBlockFile & ".ENC")
 					subLog("Packing " & strBackupBlockFile & " out of " & treetemp.Nodes.Item(ourCount - 1).Text.ToString)
-					If boolEncryptionEnabled = False Then
+					If boolEncryptionDisabled = False Then
 						subShowProgress("Encrypting block #" & BlockCount.ToString & "...")
 						subLog("Encrypting: " & strBackupBlockFile)
 						sNewFile = DataDir & strBackupBlockFile
@@ -259,7 +253,7 @@ Public Module gallaFen
 					End If
 					subShowProgress("Uploading block #" & BlockCount.ToString & " to server...")
 					subCheckConnection(ftp)
-					If boolEncryptionEnabled = False Then
+					If boolEncryptionDisabled = False Then
 						ftp.PutFile(DataDir & strBackupBlockFile & ".ENC", strBackupBlockFile & ".ENC")
 					Else
 						ftp.PutFile(DataDir & strBackupBlockFile, strBackupBlockFile)
@@ -286,7 +280,7 @@ Public Module gallaFen
 						If BlockCount > 0 Then
 							BlockCount = BlockCount + 1
 							subLog("OVERSTUFF: Packing " & strBackupBlockFile & " out of " & sLastDir)
-							If boolEncryptionEnabled = False Then
+							If boolEncryptionDisabled = False Then
 								subShowProgress("OVERSTUFF: Encrypting block #" & BlockCount.ToString & "...")
 								subLog("Encrypting: " & strBackupBlockFile)
 								sNewFile = DataDir & strBackupBlockFile
@@ -302,7 +296,7 @@ Public Module gallaFen
 								End Try
 							End If
 							subShowProgress("Uploading block #" & BlockCount.ToString & " to server...")
-							If boolEncryptionEnabled = False Then
+							If boolEncryptionDisabled = False Then
 								subCheckConnection(ftp)
 								ftp.PutFile(DataDir & strBackupBlockFile & ".ENC", strBackupBlockFile & ".ENC")
 							Else
@@ -328,7 +322,6 @@ Public Module gallaFen
 
 		FileClose(FileNum)
 		subCheckConnection(ftp)
-		FileClose(FileNum)
 		If boolCancelBackup = False Then
 			'--------------------------------
 			'get an update on directory tree
@@ -378,9 +371,7 @@ Public Module gallaFen
 				subCancel()
 				Exit Sub
 			End If
-			Dim file As String
-			For Each file In System.IO.Directory.GetFiles(path)
-				f_MyFileName = file
+			For Each f_MyFileName In System.IO.Directory.GetFiles(path)
 				' Exclude unwanted files.
 				If boolExcludeTMP = True And InStr(f_MyFileName.ToUpper, ".TMP") > 0 Then
 					subLog("Excluded file: " & f_MyFileName)
@@ -400,9 +391,7 @@ Public Module gallaFen
 				End If
 			Next
 			System.Windows.Forms.Application.DoEvents()
-			Dim dir As String
-			For Each dir In System.IO.Directory.GetDirectories(path)
-				f_MyDirName = dir
+			For Each f_MyDirName In System.IO.Directory.GetDirectories(path)
 				If boolExcludeWindowsDir = True And Left(f_MyDirName.ToUpper & "\", 11) = "C:\WINDOWS\" Then
 					subLog("Excluded dir: " & f_MyDirName)
 				Else
@@ -431,9 +420,7 @@ Public Module gallaFen
 				subCancel()
 				Exit Sub
 			End If
-			Dim file As String
-			For Each file In System.IO.Directory.GetFiles(path)
-				f_MyFileName = file
+			For Each f_MyFileName In System.IO.Directory.GetFiles(path)
 				' Exclude unwanted files.
 				If boolExcludeTMP = True And InStr(f_MyFileName.ToUpper, ".TMP") > 0 Then
 					' do nothing
@@ -451,9 +438,7 @@ Public Module gallaFen
 				End If
 			Next
 			System.Windows.Forms.Application.DoEvents()
-			Dim dir As String
-			For Each dir In System.IO.Directory.GetDirectories(path)
-				f_MyDirName = dir
+			For Each f_MyDirName In System.IO.Directory.GetDirectories(path)
 				If boolExcludeWindowsDir = True And Left(f_MyDirName.ToUpper & "\", 11) = "C:\WINDOWS\" Then
 					' do nothing
 				Else
@@ -494,7 +479,7 @@ Public Module gallaFen
 		boolCancelDisplayed = True
 		subLog("Backup Cancelled")
 		If boolInBackup = True Then
-			MsgBox("Your backup was cancelled", 48 + 0, "GallaFen Critical")
+			MsgBox("Your backup was cancelled", MsgBoxStyle.Exclamation, "GallaFen Critical")
 			boolInBackup = False
 		End If
 	End Sub
@@ -535,12 +520,10 @@ Public Module gallaFen
 	End Sub
 
 	Function funcStripPath(ByVal str As Object) As String
-		Dim s As String, loc As Integer
-		s = Replace(CType(str, String), "/", "\")
-		Dim zzz As String
+		Dim s As String
+		s = Replace(str, "/", "\")
 		Do Until InStr(s, "\") = 0
-			zzz = Right(s, Len(s) - InStr(s, "\"))
-			s = zzz
+			s = Right(s, Len(s) - InStr(s, "\"))
 		Loop
 		funcStripPath = s
 	End Function
@@ -602,7 +585,7 @@ Public Module gallaFen
 		End If
 	End Sub
 
-	Sub trayicon_click(ByVal sender As Object, ByVal e As EventArgs) Handles TrayIcon.DoubleClick
+	Sub TrayIcon_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayIcon.DoubleClick
 		If boolInBackup Then fbackupWindow.Show() Else fmainForm.Show()
 	End Sub
 
