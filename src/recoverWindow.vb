@@ -13,7 +13,7 @@ Public Class recoverWindow
 #End Region
     Private Declare Function SendMessageLong Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lParam As Long) As Long
     Public iPic As Integer
-    Public iB As Integer
+    Public iBackup As Integer
     Public ftp As ChilkatFTP
     Public fileData As Integer
     Public iLastFileBlock(100) As Integer
@@ -32,9 +32,9 @@ Public Class recoverWindow
         Dim sZipName As String
         Dim iDirsLink As Integer
     End Structure
-    Public sBackups(30) As structBackups
-    Public sDirs(500) As structFile
-    Public sFiles(5000) As structFile
+    Public sBackups(MAXBACKUPS) As structBackups
+    Public sDirs(MAXDIRS) As structFile
+    Public sFiles(MAXFILES) As structFile
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If iPic = 0 Then
             iPic = 1
@@ -47,14 +47,14 @@ Public Class recoverWindow
         ftp = New ChilkatFTP
         Me.TabControl1.SelectedTab = Me.TabPage2
         System.Windows.Forms.Application.DoEvents()
-        iMaxFiles = 5000
-        iMaxDirs = 500
+        iMaxFiles = MAXFILES
+        iMaxDirs = MAXDIRS
         ftp.Hostname = "backup.example"
         ftp.Username = textUser.Text
         ftp.Password = textPass.Text
         ftp.Connect()
         If ftp.IsConnected = 0 Then
-            msgbox("Cannot connect: " & ftp.LastErrorText.ToString)
+            msgbox("Cannot connect: " & ftp.LastErrorText)
             Exit Sub
         Else
             Label6.Visible = True
@@ -64,7 +64,7 @@ Public Class recoverWindow
             WriteLine(fileData, textUser.Text)
             WriteLine(fileData, textPass.Text)
             FileClose(fileData)
-            ftp.PutFile((datadir & "restorereq.tmp"), "restorereq")
+            ftp.PutFile(datadir & "restorereq.tmp", "restorereq")
             Call subSafeDelete(datadir & "restorereq.tmp")
             Call subSafeDelete(datadir & textUser.Text & ".tmp")
             x = 0
@@ -97,7 +97,7 @@ Public Class recoverWindow
             sBackups(x).spath = LineInput(fileData)
             sBackups(x).sTag = LineInput(fileData)
             sBackups(x).sLastFileBlock = LineInput(fileData)
-            sBackups(x).iLastFileBlock = Int(Val(sBackups(x).sLastFileBlock.ToString))
+            sBackups(x).iLastFileBlock = Int(Val(sBackups(x).sLastFileBlock))
 
             ListBox1.Items.Add(sBackups(x).sDate & ", " & sBackups(x).sTime & ":  " & sBackups(x).sTag)
             x = x + 1
@@ -126,7 +126,7 @@ Public Class recoverWindow
 
         Array.Clear(delFiles, 0, delFiles.Length)
 
-        iB = ListBox1.SelectedIndex
+        iBackup = ListBox1.SelectedIndex
         Label9.Text = "Loading directory tree information. Please wait..."
         listDirs.Enabled = False
         Button7.Enabled = False
@@ -140,10 +140,10 @@ Public Class recoverWindow
         ftp.Password = textPass.Text
         ftp.Connect()
         If ftp.IsConnected = 0 Then
-            msgbox("Cannot connect: " & ftp.LastErrorText.ToString)
+            msgbox("Cannot connect: " & ftp.LastErrorText)
             Exit Sub
         Else
-            ftp.GetFile(sBackups(iB).spath & "/dirtree.tmp", datadir & "tree.tmp")
+            ftp.GetFile(sBackups(iBackup).spath & "/dirtree.tmp", datadir & "tree.tmp")
             fileData = FreeFile()
             If Not System.IO.File.Exists(datadir & "tree.tmp") Then
                 msgbox("Unable to download backup tree data. Please try again later. If this error continues, please contact support.")
@@ -162,9 +162,7 @@ Public Class recoverWindow
                 If Strings.Right(sDirs(x).sLocalPath, 1) <> "\" Then
                     sDirs(x).sLocalPath = sDirs(x).sLocalPath & "\"
                 End If
-                Dim sZip As String
-                Input(fileData, sZip)
-                sDirs(x).sZipName = sZip
+                Input(fileData, sDirs(x).sZipName)
                 x = x + 1
             Loop
             FileClose(fileData)
@@ -187,7 +185,7 @@ Public Class recoverWindow
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        Dim Un(100000) As MoleZip.IRecordsEnumerator
+        Dim records(100000) As MoleZip.IRecordsEnumerator
         Label10.Visible = True
         Me.TabControl1.SelectedTab = Me.TabPage5
         listFiles.Enabled = False
@@ -213,7 +211,7 @@ Public Class recoverWindow
                 MsgBox("Could not download file. Please restart the program and try again later. If this continues to occur, contact support.")
                 Exit Sub
             End If
-            sRemoteFile = sBackups(iB).spath & "/" & zipName & ".ENC"
+            sRemoteFile = sBackups(iBackup).spath & "/" & zipName & ".ENC"
             ftp.GetFile(sRemoteFile, datadir & zipName & ".ENC")
             barProgress.Value = y + 1
             System.Windows.Forms.Application.DoEvents()
@@ -236,22 +234,22 @@ Public Class recoverWindow
             If y > 0 Then zip.Close()
             zip = New MoleZip.ZipFile
             zip.Open(datadir & zipName, False)
-            Un(y) = zip.Enumerate
+            records(y) = zip.Enumerate
             Do
                 If x > iMaxFiles - 100 Then
                     iMaxFiles = iMaxFiles + 500
                     ReDim Preserve sFiles(iMaxFiles)
                 End If
                 System.Windows.Forms.Application.DoEvents()
-                Un(y).Next()
-                If Un(y).value = "" Then Exit Do 'Check if EOF
-                listFiles.Items.Add(sDirs(listDirs.SelectedIndices(y)).sLocalPath & Un(y).value)
+                records(y).Next()
+                If records(y).value = "" Then Exit Do 'Check if EOF
+                listFiles.Items.Add(sDirs(listDirs.SelectedIndices(y)).sLocalPath & records(y).value)
                 sFiles(x).sDirOnly = sDirs(listDirs.SelectedIndices(y)).sLocalPath
-                sFiles(x).sLocalPath = sDirs(listDirs.SelectedIndices(y)).sLocalPath & Un(y).value
+                sFiles(x).sLocalPath = sDirs(listDirs.SelectedIndices(y)).sLocalPath & records(y).value
                 sFiles(x).sZipName = sDirs(listDirs.SelectedIndices(y)).sZipName
                 x = x + 1
             Loop
-            Un(y) = Nothing
+            records(y) = Nothing
         Next
         ftp.Disconnect()
         zip.Close()
@@ -298,17 +296,15 @@ Public Class recoverWindow
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         'Unpack all selected files
         'Add a skip dialog window just in case
-        Dim iCount As Integer
         Dim zip As MoleZip.ZipFile = New MoleZip.ZipFileClass
         Dim skip As New existDialog
         Dim sAnswer As String = ""
         Dim sZipName As String
-        Dim sClosedZip As String = ""
+        Dim sOpenZip As String = ""
         Dim sDir As String
         Dim sFileDest As String
         dialogDirs.SelectedPath = "" 'Reset any previous path
         For x = 0 To listFiles.SelectedItems.Count - 1
-            iCount = listFiles.SelectedIndices(x)
             sZipName = sFiles(listFiles.SelectedIndices(x)).sZipName
             If checkOriginal.Checked = True Then
                 sDir = sFiles(listFiles.SelectedIndices(x)).sDirOnly
@@ -321,15 +317,15 @@ Public Class recoverWindow
                 End If
             End If
             sFileDest = sDir & funcStripPath(sFiles(listFiles.SelectedIndices(x)).sLocalPath)
-            If sZipName <> sClosedZip Then
-                If sClosedZip <> "" Then
+            If sZipName <> sOpenZip Then
+                If sOpenZip <> "" Then
                     zip.Close()
                     zip = Nothing
-                    subSafeDelete(datadir & sClosedZip) 'Removes (closed) encrypted zip file of previous zip
+                    subSafeDelete(datadir & sOpenZip) 'Removes the previous block's decrypted zip, now closed
                 End If
                 zip = New MoleZip.ZipFileClass
                 zip.Open(datadir & sZipName, False)
-                sClosedZip = sZipName
+                sOpenZip = sZipName
             End If
             If System.IO.File.Exists(sFileDest) Then 'File already exists
                 If sAnswer = "" Then 'If no answer has yet been given
@@ -375,9 +371,9 @@ Public Class recoverWindow
                 Call subUnpack(sDir, sFileDest, sFileDest, zip)
             End If
         Next
-        If sClosedZip <> "" Then
+        If sOpenZip <> "" Then
             zip.Close()
-            subSafeDelete(datadir & sClosedZip)
+            subSafeDelete(datadir & sOpenZip)
         End If
         Select Case MsgBox("The selected files were recovered. Would you like to recover more files?", MsgBoxStyle.YesNo, "GallaFen Recovery Wizard")
             Case MsgBoxResult.Yes
