@@ -54,27 +54,27 @@ Public Class recoverWindow
         ftp.Password = textPass.Text
         ftp.Connect()
         If ftp.IsConnected = 0 Then
-            msgbox("Cannot connect: " & ftp.LastErrorText)
+            MsgBox("Cannot connect: " & ftp.LastErrorText)
             Exit Sub
         Else
             Label6.Visible = True
             System.Windows.Forms.Application.DoEvents()
             fileData = FreeFile()
-            FileOpen(fileData, datadir & "restorereq.tmp", OpenMode.output)
+            FileOpen(fileData, DataDir & "restorereq.tmp", OpenMode.Output)
             WriteLine(fileData, textUser.Text)
             WriteLine(fileData, textPass.Text)
             FileClose(fileData)
-            ftp.PutFile(datadir & "restorereq.tmp", "restorereq")
-            Call subSafeDelete(datadir & "restorereq.tmp")
-            Call subSafeDelete(datadir & textUser.Text & ".tmp")
+            ftp.PutFile(DataDir & "restorereq.tmp", "restorereq")
+            Call subSafeDelete(DataDir & "restorereq.tmp")
+            Call subSafeDelete(DataDir & textUser.Text & ".tmp")
             x = 0
-            Do Until System.IO.File.Exists(datadir & textUser.Text & ".tmp")
+            Do Until System.IO.File.Exists(DataDir & textUser.Text & ".tmp")
                 x = x + 1
                 If x > 40 Then
                     MsgBox("Unable to retrieve information from server. Try back later.")
                     Exit Sub
                 End If
-                ftp.GetFile(textUser.Text & ".tmp", datadir & textUser.Text & ".tmp")
+                ftp.GetFile(textUser.Text & ".tmp", DataDir & textUser.Text & ".tmp")
             Loop
             ftp.DeleteRemoteFile(textUser.Text & ".tmp")
             ftp.Disconnect()
@@ -89,7 +89,7 @@ Public Class recoverWindow
         System.Windows.Forms.Application.DoEvents()
         x = 0
         fileData = FreeFile()
-        FileOpen(fileData, datadir & textUser.Text & ".tmp", OpenMode.Input)
+        FileOpen(fileData, DataDir & textUser.Text & ".tmp", OpenMode.Input)
         Do Until EOF(fileData)
             If x > UBound(sBackups) Then ReDim Preserve sBackups(x + 30)
             sBackups(x).sDate = LineInput(fileData)
@@ -103,7 +103,7 @@ Public Class recoverWindow
             x = x + 1
         Loop
         FileClose(fileData)
-        Call subSafeDelete(datadir & textUser.Text & ".tmp")
+        Call subSafeDelete(DataDir & textUser.Text & ".tmp")
 
     End Sub
 
@@ -140,16 +140,16 @@ Public Class recoverWindow
         ftp.Password = textPass.Text
         ftp.Connect()
         If ftp.IsConnected = 0 Then
-            msgbox("Cannot connect: " & ftp.LastErrorText)
+            MsgBox("Cannot connect: " & ftp.LastErrorText)
             Exit Sub
         Else
-            ftp.GetFile(sBackups(iBackup).spath & "/dirtree.tmp", datadir & "tree.tmp")
+            ftp.GetFile(sBackups(iBackup).spath & "/dirtree.tmp", DataDir & "tree.tmp")
             fileData = FreeFile()
-            If Not System.IO.File.Exists(datadir & "tree.tmp") Then
-                msgbox("Unable to download backup tree data. Please try again later. If this error continues, please contact support.")
+            If Not System.IO.File.Exists(DataDir & "tree.tmp") Then
+                MsgBox("Unable to download backup tree data. Please try again later. If this error continues, please contact support.")
                 Exit Sub
             End If
-            FileOpen(fileData, datadir & "tree.tmp", OpenMode.Input)
+            FileOpen(fileData, DataDir & "tree.tmp", OpenMode.Input)
             x = 0
             Do Until EOF(fileData)
                 If x > iMaxDirs - 100 Then
@@ -166,7 +166,7 @@ Public Class recoverWindow
                 x = x + 1
             Loop
             FileClose(fileData)
-            Call subSafeDelete(datadir & "tree.tmp")
+            Call subSafeDelete(DataDir & "tree.tmp")
             If radioFiles.Checked = True Then
                 Label9.Text = "Please select the directory where the file(s) you'd like to recover reside. Don't worry, you can always come back and select more if they're not all in the same directory."
             ElseIf RadioDirs.Checked = True Then
@@ -212,14 +212,14 @@ Public Class recoverWindow
                 Exit Sub
             End If
             sRemoteFile = sBackups(iBackup).spath & "/" & zipName & ".ENC"
-            ftp.GetFile(sRemoteFile, datadir & zipName & ".ENC")
+            ftp.GetFile(sRemoteFile, DataDir & zipName & ".ENC")
             barProgress.Value = y + 1
             System.Windows.Forms.Application.DoEvents()
-            If Not System.IO.File.Exists(datadir & zipName & ".ENC") Then
+            If Not System.IO.File.Exists(DataDir & zipName & ".ENC") Then
                 MsgBox("Could not download file. Please restart the program and try again later. If this continues to occur, contact support.")
                 Exit Sub
             End If
-            zipFile = datadir & zipName & ".ENC"
+            zipFile = DataDir & zipName & ".ENC"
             Try
                 crypt.DecryptFile(zipFile, encryptionPassword)
             Catch ex As Exception
@@ -227,13 +227,13 @@ Public Class recoverWindow
                 Me.Hide()
                 Exit Sub
             End Try
-            If zipFile <> datadir & zipName Then
-                subSafeDelete(datadir & zipName)
-                System.IO.File.Move(zipFile, datadir & zipName)
+            If zipFile <> DataDir & zipName Then
+                subSafeDelete(DataDir & zipName)
+                System.IO.File.Move(zipFile, DataDir & zipName)
             End If
             If y > 0 Then zip.Close()
             zip = New MoleZip.ZipFile
-            zip.Open(datadir & zipName, False)
+            zip.Open(DataDir & zipName, False)
             records(y) = zip.Enumerate
             Do
                 If x > iMaxFiles - 100 Then
@@ -321,10 +321,10 @@ Public Class recoverWindow
                 If sOpenZip <> "" Then
                     zip.Close()
                     zip = Nothing
-                    subSafeDelete(datadir & sOpenZip) 'Removes the previous block's decrypted zip, now closed
+                    subSafeDelete(DataDir & sOpenZip) 'Removes the previous block's decrypted zip, now closed
                 End If
                 zip = New MoleZip.ZipFileClass
-                zip.Open(datadir & sZipName, False)
+                zip.Open(DataDir & sZipName, False)
                 sOpenZip = sZipName
             End If
             If System.IO.File.Exists(sFileDest) Then 'File already exists
@@ -373,7 +373,7 @@ Public Class recoverWindow
         Next
         If sOpenZip <> "" Then
             zip.Close()
-            subSafeDelete(datadir & sOpenZip)
+            subSafeDelete(DataDir & sOpenZip)
         End If
         Select Case MsgBox("The selected files were recovered. Would you like to recover more files?", MsgBoxStyle.YesNo, "GallaFen Recovery Wizard")
             Case MsgBoxResult.Yes
@@ -418,12 +418,12 @@ Public Class recoverWindow
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        Call subSafeDelete(datadir & "tree.tmp")
+        Call subSafeDelete(DataDir & "tree.tmp")
         Me.Hide()
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        Call subSafeDelete(datadir & "tree.tmp")
+        Call subSafeDelete(DataDir & "tree.tmp")
         Me.Hide()
     End Sub
 
