@@ -9,7 +9,7 @@ Public Class schedulerWindow
     ''' </summary>
     Public sDay As String
     Public strFocus As String
-    Public iLoad As Boolean
+    Public boolLoading As Boolean
     Public inroutine As Boolean
 
     Public Sub New()
@@ -30,7 +30,7 @@ Public Class schedulerWindow
         End If
         If Not radioWeekly.Checked Then Exit Sub
         sDay = "Sunday"
-        Call doit()
+        Call subShowScheduleLabel()
     End Sub
     Private Sub CheckBox2_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.Click
         If CheckBox2.Checked Then
@@ -42,7 +42,7 @@ Public Class schedulerWindow
         End If
         If Not radioWeekly.Checked Then Exit Sub
         sDay = "Monday"
-        Call doit()
+        Call subShowScheduleLabel()
     End Sub
     Private Sub CheckBox3_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox3.Click
         If CheckBox3.Checked Then
@@ -54,7 +54,7 @@ Public Class schedulerWindow
         End If
         If Not radioWeekly.Checked Then Exit Sub
         sDay = "Tuesday"
-        Call doit()
+        Call subShowScheduleLabel()
     End Sub
     Private Sub CheckBox4_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.Click
         If CheckBox4.Checked Then
@@ -66,7 +66,7 @@ Public Class schedulerWindow
         End If
         If Not radioWeekly.Checked Then Exit Sub
         sDay = "Wednesday"
-        Call doit()
+        Call subShowScheduleLabel()
     End Sub
     Private Sub CheckBox5_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox5.Click
         If CheckBox5.Checked Then
@@ -78,7 +78,7 @@ Public Class schedulerWindow
         End If
         If Not radioWeekly.Checked Then Exit Sub
         sDay = "Thursday"
-        Call doit()
+        Call subShowScheduleLabel()
     End Sub
     Private Sub CheckBox6_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox6.Click
         If CheckBox6.Checked Then
@@ -90,7 +90,7 @@ Public Class schedulerWindow
         End If
         If Not radioWeekly.Checked Then Exit Sub
         sDay = "Friday"
-        Call doit()
+        Call subShowScheduleLabel()
     End Sub
     Private Sub CheckBox7_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox7.Click
         If CheckBox7.Checked Then
@@ -102,18 +102,17 @@ Public Class schedulerWindow
         End If
         If Not radioWeekly.Checked Then Exit Sub
         sDay = "Saturday"
-        Call doit()
+        Call subShowScheduleLabel()
     End Sub
     ''' <summary>
     ''' Label1 is hidden only when sDay is "never"; a day name or "day" shows it.
     ''' </summary>
-    Private Sub doit()
+    Private Sub subShowScheduleLabel()
         If sDay = "never" Then
             Label1.Visible = False
             Exit Sub
         End If
         Label1.Visible = True
-        Exit Sub
     End Sub
 
     Private Sub schedulerWindow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -121,7 +120,7 @@ Public Class schedulerWindow
         Dim sVal As String, iCount As Integer = 0
         ' Stops radioDaily_CheckedChanged from overwriting the days just read when a mode radio is
         ' set below.
-        iLoad = True
+        boolLoading = True
         ' Any failure here, including a missing key that leaves ws Nothing, skips the remaining
         ' reads. The boxes and schedule then keep their earlier state, and tBackupTime keeps its
         ' previous value.
@@ -135,65 +134,65 @@ Public Class schedulerWindow
             If sVal.ToUpper = "TRUE" Then
                 ' schedule runs from 1 (Sunday) to 7 (Saturday) and is filled only here;
                 ' Button1_Click does not update it.
-                schedule(1) = True
+                schedule(Sunday) = True
                 CheckBox1.Checked = True
                 iCount = iCount + 1
             Else
-                schedule(1) = False
+                schedule(Sunday) = False
                 CheckBox1.Checked = False
             End If
             sVal = ws.GetValue("Monday", "0")
             If sVal.ToUpper = "TRUE" Then
                 iCount = iCount + 1
-                schedule(2) = True
+                schedule(Monday) = True
                 CheckBox2.Checked = True
             Else
-                schedule(2) = False
+                schedule(Monday) = False
                 CheckBox2.Checked = False
             End If
             sVal = ws.GetValue("Tuesday", "0")
             If sVal.ToUpper = "TRUE" Then
                 iCount = iCount + 1
-                schedule(3) = True
+                schedule(Tuesday) = True
                 CheckBox3.Checked = True
             Else
-                schedule(3) = False
+                schedule(Tuesday) = False
                 CheckBox3.Checked = False
             End If
             sVal = ws.GetValue("Wednesday", "0")
             If sVal.ToUpper = "TRUE" Then
                 iCount = iCount + 1
-                schedule(4) = True
+                schedule(Wednesday) = True
                 CheckBox4.Checked = True
             Else
-                schedule(4) = False
+                schedule(Wednesday) = False
                 CheckBox4.Checked = False
             End If
             sVal = ws.GetValue("Thursday", "0")
             If sVal.ToUpper = "TRUE" Then
                 iCount = iCount + 1
-                schedule(5) = True
+                schedule(Thursday) = True
                 CheckBox5.Checked = True
             Else
-                schedule(5) = False
+                schedule(Thursday) = False
                 CheckBox5.Checked = False
             End If
             sVal = ws.GetValue("Friday", "0")
             If sVal.ToUpper = "TRUE" Then
                 iCount = iCount + 1
-                schedule(6) = True
+                schedule(Friday) = True
                 CheckBox6.Checked = True
             Else
-                schedule(6) = False
+                schedule(Friday) = False
                 CheckBox6.Checked = False
             End If
             sVal = ws.GetValue("Saturday", "0")
             If sVal.ToUpper = "TRUE" Then
                 iCount = iCount + 1
-                schedule(7) = True
+                schedule(Saturday) = True
                 CheckBox7.Checked = True
             Else
-                schedule(7) = False
+                schedule(Saturday) = False
                 CheckBox7.Checked = False
             End If
             tBackupTime = ws.GetValue("backupTime", "")
@@ -222,7 +221,7 @@ Public Class schedulerWindow
         ' Runs after the mode is set, so a loaded daily schedule stays selected; it only blocks
         ' choosing daily afterwards.
         If perm.dailyweekly = "weekly" Then radioDaily.Enabled = False
-        iLoad = False
+        boolLoading = False
         ' Tag "setup" shows the help panel over the day list.
         If Me.Tag = "setup" Then Panel3.Visible = True
     End Sub
@@ -326,7 +325,7 @@ Public Class schedulerWindow
             textAMPM.Enabled = True
             VScrollBar1.Enabled = True
             ' During load the stored days are kept; only a user switch to daily checks all seven.
-            If iLoad = False Then
+            If boolLoading = False Then
                 CheckBox1.Checked = True
                 CheckBox2.Checked = True
                 CheckBox3.Checked = True
@@ -336,7 +335,7 @@ Public Class schedulerWindow
                 CheckBox7.Checked = True
                 sDay = "day"
             End If
-            Call doit()
+            Call subShowScheduleLabel()
         ElseIf radioWeekly.Checked Then
             CheckBox1.Enabled = True
             CheckBox2.Enabled = True
@@ -350,7 +349,7 @@ Public Class schedulerWindow
             textMinute.Enabled = True
             textAMPM.Enabled = True
             VScrollBar1.Enabled = True
-            If iLoad = False Then
+            If boolLoading = False Then
                 CheckBox1.Checked = False
                 CheckBox2.Checked = False
                 CheckBox3.Checked = False
@@ -362,7 +361,7 @@ Public Class schedulerWindow
                 CheckBox2_click(Me, New EventArgs)
                 sDay = "Monday"
             End If
-            Call doit()
+            Call subShowScheduleLabel()
         Else
             CheckBox1.Enabled = False
             CheckBox2.Enabled = False
@@ -386,7 +385,7 @@ Public Class schedulerWindow
             textAMPM.Enabled = False
             VScrollBar1.Enabled = False
             sDay = "never"
-            Call doit()
+            Call subShowScheduleLabel()
         End If
     End Sub
 
@@ -455,20 +454,16 @@ Public Class schedulerWindow
         ' Hide keeps this instance and its edits. Load runs only on first show, so the registry is
         ' not read again when the form is shown again.
         Me.Hide()
-        Exit Sub
     End Sub
 
     Private Sub textHour_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles textHour.GotFocus
         strFocus = "Hour"
-        Exit Sub
     End Sub
     Private Sub textMinute_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles textMinute.GotFocus
         strFocus = "Minute"
-        Exit Sub
     End Sub
     Private Sub textAMPM_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles textAMPM.GotFocus
         strFocus = "AMPM"
-        Exit Sub
     End Sub
 
     Private Sub VScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
@@ -519,19 +514,17 @@ Public Class schedulerWindow
     Private Sub textAMPM_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles textAMPM.KeyPress
         Application.DoEvents()
         ' Any key other than A or a, Backspace included, selects PM.
-        If CStr(e.KeyChar) = "A" Or CStr(e.KeyChar) = "a" Then
+        If e.KeyChar = "A" Or e.KeyChar = "a" Then
             textAMPM.Text = "AM"
         Else
             textAMPM.Text = "PM"
         End If
-        Exit Sub
     End Sub
 
     Private Sub textHour_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles textHour.KeyPress
     End Sub
 
     Private Sub textMinute_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles textMinute.TextChanged
-        Exit Sub
     End Sub
 
     Private Sub textHour_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles textHour.KeyUp
@@ -542,7 +535,6 @@ Public Class schedulerWindow
     ''' radio clears.
     ''' </summary>
     Private Sub radioWeekly_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radioWeekly.CheckedChanged
-        Exit Sub
     End Sub
 
 
@@ -559,7 +551,6 @@ Public Class schedulerWindow
         ElseIf Val(textHour.Text) < 1 Then
             textHour.Text = "01"
         End If
-        Exit Sub
     End Sub
 
     Private Sub textMinute_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles textMinute.LostFocus
@@ -570,7 +561,6 @@ Public Class schedulerWindow
         If Val(textMinute.Text) > 59 Or Val(textMinute.Text) < 1 Then
             textMinute.Text = "00"
         End If
-        Exit Sub
     End Sub
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
