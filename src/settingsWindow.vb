@@ -15,7 +15,7 @@ Public Class settingsWindow
 
     End Sub
 
-    Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles checkEnableEncryption.CheckedChanged
+    Sub checkEnableEncryption_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles checkEnableEncryption.CheckedChanged
         If Me.checkEnableEncryption.Checked = False Then
             Me.Button2.Enabled = False
             MsgBox("It is highly recommended you use encryption. With the encryption turned off, it may be possible for your information to be viewed by a third party as it is in transit to the GallaFen server.")
@@ -28,8 +28,7 @@ Public Class settingsWindow
         Dim Node As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode()
         boolBackupDirsChanged = False
         Dim i As Integer
-        Dim x As Integer = 0
-        For i = x To DriveListBox1.Items.Count - 1
+        For i = 0 To DriveListBox1.Items.Count - 1
             If Microsoft.VisualBasic.Left(DriveListBox1.Items(i), 2) <> "a:" Then
                 treeDrives.Items.Add(DriveListBox1.Items(i).ToString)
             End If
@@ -69,20 +68,14 @@ Public Class settingsWindow
             If loadLine = "SOME" Then
                 radioSomeData.Checked = True
                 radioAllData.Checked = False
-                Dim lineCount As Integer
-                lineCount = 0
                 While Not EOF(FileNum)
-                    lineCount = lineCount + 1
                     Input(FileNum, loadLine)
                     listSelected.Items.Add(loadLine)
                 End While
             Else
                 radioSomeData.Checked = False
                 radioAllData.Checked = True
-                Dim lineCount As Integer
-                lineCount = 0
                 While Not EOF(FileNum)
-                    lineCount = lineCount + 1
                     Input(FileNum, loadLine)
                     For i = 0 To treeDrives.Items.Count - 1
                         If Microsoft.VisualBasic.Left(treeDrives.Items.Item(i).ToString, 2) = loadLine Then
@@ -91,20 +84,14 @@ Public Class settingsWindow
                     Next
                 End While
             End If
-            Dim workarray() As Integer
-            ReDim workarray(0)
-            workarray(0) = FileNum
             ' Close the file.
-            FileClose(workarray)
+            FileClose(FileNum)
         Catch
             radioSomeData.Checked = True
             radioAllData.Checked = False
         End Try
-        Dim workarray2() As Integer
-        ReDim workarray2(0)
-        workarray2(0) = FileNum
         ' Close the file.
-        FileClose(workarray2)
+        FileClose(FileNum)
 
         ' Make sure the user hasn't already logged in and saved their
         ' username and password. If they have, there's no reason to null
@@ -148,7 +135,6 @@ Public Class settingsWindow
         If Node Is Nothing Then Exit Sub
 
         Dim i As Integer
-        Dim Temp As String = Node.Text
         ' Get a list of this node's subnodes
 
         If Node.Nodes.Count > 1 Then
@@ -211,16 +197,16 @@ Public Class settingsWindow
 
         If treeDirs.SelectedNode Is Nothing Then Exit Sub
 
-        If Len(treeDirs.SelectedNode.FullPath.ToString) > 2 Then
-            If Not (listSelected.Items.Contains(treeDirs.SelectedNode.FullPath.ToString)) Then
+        If Len(treeDirs.SelectedNode.FullPath) > 2 Then
+            If Not (listSelected.Items.Contains(treeDirs.SelectedNode.FullPath)) Then
                 Dim x As Integer
                 For x = 0 To listSelected.Items.Count - 1
-                    If Microsoft.VisualBasic.Left(treeDirs.SelectedNode.FullPath.ToString & "\", Len(listSelected.Items.Item(x))) = listSelected.Items.Item(x) Then
-                        MsgBox("You have already added " & listSelected.Items.Item(x) & ", when you did that, it automatically added " & treeDirs.SelectedNode.FullPath.ToString & "\ also.", MsgBoxStyle.Information, "GallaFen")
+                    If Microsoft.VisualBasic.Left(treeDirs.SelectedNode.FullPath & "\", Len(listSelected.Items.Item(x))) = listSelected.Items.Item(x) Then
+                        MsgBox("You have already added " & listSelected.Items.Item(x) & ", when you did that, it automatically added " & treeDirs.SelectedNode.FullPath & "\ also.", MsgBoxStyle.Information, "GallaFen")
                         Exit Sub
                     End If
                 Next
-                listSelected.Items.Add(treeDirs.SelectedNode.FullPath.ToString & "\")
+                listSelected.Items.Add(treeDirs.SelectedNode.FullPath & "\")
             End If
         End If
     End Sub
@@ -287,30 +273,27 @@ Public Class settingsWindow
 
                 End If
 
-                Dim workarray() As Integer
-                ReDim workarray(0)
-                workarray(0) = FileNum
-                FileClose(workarray)
+                FileClose(FileNum)
             Catch err As Exception
                 FileClose(FileNum)
-                MsgBox("Warning: Could not write configuration file!" & Chr(13) & err.ToString, 16, "GallaFen Critical")
+                MsgBox("Warning: Could not write configuration file!" & Chr(13) & err.ToString, MsgBoxStyle.Critical, "GallaFen Critical")
             End Try
             lRunningSize = 0
             lRunningFiles = 0
-            Dim Node3 As System.Windows.Forms.TreeNode
+            Dim rootNode As System.Windows.Forms.TreeNode
             If radioAllData.Checked = True Then
                 Dim i As Integer
                 For i = 0 To treeDrives.CheckedItems.Count - 1
-                    Node3 = New System.Windows.Forms.TreeNode(Microsoft.VisualBasic.Left(CStr(treeDrives.CheckedItems(i)), 2) & "\")
-                    treetemp.Nodes.Add(Node3)
+                    rootNode = New System.Windows.Forms.TreeNode(Microsoft.VisualBasic.Left(CStr(treeDrives.CheckedItems(i)), 2) & "\")
+                    treetemp.Nodes.Add(rootNode)
                     FILLTreeV2(Microsoft.VisualBasic.Left(CStr(treeDrives.CheckedItems(i)), 2) & "\")
                 Next
             Else
                 Dim i As Integer
                 While storeArray(i) <> ""
-                    Node3 = New System.Windows.Forms.TreeNode(CStr(storeArray(i)))
-                    treetemp.Nodes.Add(Node3)
-                    FILLTreeV2(CStr(storeArray(i)))
+                    rootNode = New System.Windows.Forms.TreeNode(storeArray(i))
+                    treetemp.Nodes.Add(rootNode)
+                    FILLTreeV2(storeArray(i))
                     i = i + 1
                 End While
             End If
@@ -336,10 +319,10 @@ Public Class settingsWindow
             If checkPermissions(False) = "SIZE" Then Exit Sub
         End If
         If Me.Tag = "setup" Then
-            Dim schedule1 As New schedulerWindow
-            schedule1.Tag = "setup"
+            Dim fschedulerWindow As New schedulerWindow
+            fschedulerWindow.Tag = "setup"
             Me.Hide()
-            schedule1.ShowDialog()
+            fschedulerWindow.ShowDialog()
         Else
             Me.Hide()
         End If
@@ -389,7 +372,7 @@ Public Class settingsWindow
             Me.Button3.Hide()
             Me.Button5.Show()
         Else
-            MsgBox("The password you have entered is incorrect. Please try again", 48, "GallaFen Encryption Engine Error")
+            MsgBox("The password you have entered is incorrect. Please try again", MsgBoxStyle.Exclamation, "GallaFen Encryption Engine Error")
         End If
 
     End Sub
@@ -397,12 +380,12 @@ Public Class settingsWindow
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         If Me.textNew.Text = Me.textConfirm.Text Then
             If Len(textNew.Text) < 5 Then
-                MsgBox("Password must be at least 5 characters", 48, "GallaFen Encryption Engine")
+                MsgBox("Password must be at least 5 characters", MsgBoxStyle.Exclamation, "GallaFen Encryption Engine")
                 Me.textNew.Text = ""
                 Me.textConfirm.Text = ""
             Else
                 encryptionPassword = textNew.Text
-                MsgBox("Password Changed", 64, "GallaFen Encryption Engine")
+                MsgBox("Password Changed", MsgBoxStyle.Information, "GallaFen Encryption Engine")
                 Me.Button5.Visible = False
                 Me.textConfirm.Hide()
                 Me.textNew.Hide()
@@ -415,7 +398,7 @@ Public Class settingsWindow
                 Me.Button7.Enabled = True
             End If
         Else
-            MsgBox("Passwords don't match!", 48, "GallaFen Encryption Engine")
+            MsgBox("Passwords don't match!", MsgBoxStyle.Exclamation, "GallaFen Encryption Engine")
         End If
     End Sub
 
