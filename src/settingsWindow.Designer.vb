@@ -25,7 +25,7 @@ Partial Class settingsWindow
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents treeDrives As System.Windows.Forms.CheckedListBox
+    Friend WithEvents listDrives As System.Windows.Forms.CheckedListBox
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
     Public WithEvents treeDirs As System.Windows.Forms.TreeView
     Friend WithEvents Label3 As System.Windows.Forms.Label
@@ -91,7 +91,7 @@ Partial Class settingsWindow
         Me.Button4 = New System.Windows.Forms.Button
         Me.Button1 = New System.Windows.Forms.Button
         Me.listSelected = New System.Windows.Forms.ListBox
-        Me.treeDrives = New System.Windows.Forms.CheckedListBox
+        Me.listDrives = New System.Windows.Forms.CheckedListBox
         Me.treeDirs = New System.Windows.Forms.TreeView
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.Label3 = New System.Windows.Forms.Label
@@ -162,7 +162,7 @@ Partial Class settingsWindow
         Me.TabPage1.Controls.Add(Me.Button4)
         Me.TabPage1.Controls.Add(Me.Button1)
         Me.TabPage1.Controls.Add(Me.listSelected)
-        Me.TabPage1.Controls.Add(Me.treeDrives)
+        Me.TabPage1.Controls.Add(Me.listDrives)
         Me.TabPage1.Controls.Add(Me.treeDirs)
         Me.TabPage1.Controls.Add(Me.Label3)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
@@ -305,13 +305,13 @@ Partial Class settingsWindow
         Me.listSelected.Sorted = True
         Me.listSelected.TabIndex = 4
         '
-        'treeDrives
+        'listDrives
         '
-        Me.treeDrives.Location = New System.Drawing.Point(16, 80)
-        Me.treeDrives.Name = "treeDrives"
-        Me.treeDrives.Size = New System.Drawing.Size(488, 34)
-        Me.treeDrives.TabIndex = 1
-        Me.ToolTip1.SetToolTip(Me.treeDrives, "Check the drives you'd like to back up")
+        Me.listDrives.Location = New System.Drawing.Point(16, 80)
+        Me.listDrives.Name = "listDrives"
+        Me.listDrives.Size = New System.Drawing.Size(488, 34)
+        Me.listDrives.TabIndex = 1
+        Me.ToolTip1.SetToolTip(Me.listDrives, "Check the drives you'd like to back up")
         '
         'treeDirs
         '

@@ -30,15 +30,15 @@ Public Class settingsWindow
         Dim i As Integer
         For i = 0 To DriveListBox1.Items.Count - 1
             If Microsoft.VisualBasic.Left(DriveListBox1.Items(i), 2) <> "a:" Then
-                treeDrives.Items.Add(DriveListBox1.Items(i).ToString)
+                listDrives.Items.Add(DriveListBox1.Items(i).ToString)
             End If
         Next
         Try
-            For i = 0 To treeDrives.Items.Count - 1
+            For i = 0 To listDrives.Items.Count - 1
                 Node = New System.Windows.Forms.TreeNode()
                 Node.ImageIndex = 0
                 Node.SelectedImageIndex = 0
-                Node.Text = Microsoft.VisualBasic.Left(treeDrives.Items.Item(i), 2)
+                Node.Text = Microsoft.VisualBasic.Left(listDrives.Items.Item(i), 2)
                 Node.Nodes.Add("")
                 treeDirs.Nodes.Add(Node)
             Next
@@ -77,9 +77,9 @@ Public Class settingsWindow
                 radioAllData.Checked = True
                 While Not EOF(FileNum)
                     Input(FileNum, loadLine)
-                    For i = 0 To treeDrives.Items.Count - 1
-                        If Microsoft.VisualBasic.Left(treeDrives.Items.Item(i).ToString, 2) = loadLine Then
-                            treeDrives.SetItemChecked(i, True)
+                    For i = 0 To listDrives.Items.Count - 1
+                        If Microsoft.VisualBasic.Left(listDrives.Items.Item(i).ToString, 2) = loadLine Then
+                            listDrives.SetItemChecked(i, True)
                         End If
                     Next
                 End While
@@ -233,13 +233,13 @@ Public Class settingsWindow
 
         If radioAllData.Checked = True Then
             Me.treeDirs.Enabled = False
-            Me.treeDrives.Enabled = True
+            Me.listDrives.Enabled = True
             Me.listSelected.Enabled = False
             Me.Button1.Enabled = False
             Me.Button4.Enabled = False
         Else
             Me.treeDirs.Enabled = True
-            Me.treeDrives.Enabled = False
+            Me.listDrives.Enabled = False
             Me.listSelected.Enabled = True
             Me.Button1.Enabled = True
             Me.Button4.Enabled = True
@@ -260,8 +260,8 @@ Public Class settingsWindow
                 If radioAllData.Checked = True Then
                     WriteLine(FileNum, "ALL")
                     Dim i As Integer
-                    For i = 0 To treeDrives.CheckedItems.Count - 1
-                        WriteLine(FileNum, Microsoft.VisualBasic.Left(CStr(treeDrives.CheckedItems(i)), 2))
+                    For i = 0 To listDrives.CheckedItems.Count - 1
+                        WriteLine(FileNum, Microsoft.VisualBasic.Left(CStr(listDrives.CheckedItems(i)), 2))
                     Next
                 Else
                     WriteLine(FileNum, "SOME")
@@ -283,10 +283,10 @@ Public Class settingsWindow
             Dim rootNode As System.Windows.Forms.TreeNode
             If radioAllData.Checked = True Then
                 Dim i As Integer
-                For i = 0 To treeDrives.CheckedItems.Count - 1
-                    rootNode = New System.Windows.Forms.TreeNode(Microsoft.VisualBasic.Left(CStr(treeDrives.CheckedItems(i)), 2) & "\")
+                For i = 0 To listDrives.CheckedItems.Count - 1
+                    rootNode = New System.Windows.Forms.TreeNode(Microsoft.VisualBasic.Left(CStr(listDrives.CheckedItems(i)), 2) & "\")
                     treetemp.Nodes.Add(rootNode)
-                    FILLTreeV2(Microsoft.VisualBasic.Left(CStr(treeDrives.CheckedItems(i)), 2) & "\")
+                    FILLTreeV2(Microsoft.VisualBasic.Left(CStr(listDrives.CheckedItems(i)), 2) & "\")
                 Next
             Else
                 Dim i As Integer
