@@ -1,9 +1,9 @@
-' One short test a job (J1 to J8), each through the program's own windows and code.
+' Tests of what the program does, each through its own windows and code.
 Public Class JobTests
     Inherits GallaFenTest
 
     <Fact>
-    Public Sub J1_StartPutsSavedSettingsInForce()
+    Public Sub StartPutsSavedSettingsInForce()
         Dim oRegKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Settings")
         oRegKey.SetValue("serverUser", "ann")
         oRegKey.SetValue("serverPass", SimpleCrypt("server-pw"))
@@ -23,7 +23,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J2_FirstStartLeadsThroughSettingsToScheduler()
+    Public Sub FirstStartLeadsThroughSettingsToScheduler()
         Dim opened As New List(Of String)
         answerer.OnWindow = Sub(f)
                                 If TypeOf f Is settingsWindow Then
@@ -46,7 +46,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J3_FoldersPickedInTheTreeAreSavedAndShownAgain()
+    Public Sub FoldersPickedInTheTreeAreSavedAndShownAgain()
         Dim sDocs As String = MakeFolder("docs", "a.txt", "sub/b.txt")
         Dim w As New settingsWindow
         w.Show()
@@ -78,7 +78,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J4_PasswordsAndExclusionsAreSavedAndShownAgain()
+    Public Sub PasswordsAndExclusionsAreSavedAndShownAgain()
         Dim w As New settingsWindow
         w.Show()
         w.TabControl1.SelectedTab = w.TabPage2
@@ -108,7 +108,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J5_ScheduleSetFromTheMainWindowIsSavedAndShownAgain()
+    Public Sub ScheduleSetFromTheMainWindowIsSavedAndShownAgain()
         Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\GallaFen\\GallaFenApp\\Settings")
         Dim f As mainForm = StartMainForm()
         answerer.OnWindow = Sub(form)
@@ -137,7 +137,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J6_BackUpNowFilesEncryptedBlocksOnTheServer()
+    Public Sub BackUpNowFilesEncryptedBlocksOnTheServer()
         MakeAccount("ann", "server-pw")
         Dim sDocs As String = MakeFolder("docs", "a.txt", "sub/b.txt")
         SaveSettings({sDocs}, "ann", "server-pw", "secret-key")
@@ -157,7 +157,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J7_TickedDayAndTimeStartABackupByItself()
+    Public Sub TickedDayAndTimeStartABackupByItself()
         MakeAccount("ann", "server-pw")
         SaveSettings({MakeFolder("docs", "a.txt")}, "ann", "server-pw", "secret-key")
         If Now.Second > 45 Then Threading.Thread.Sleep((61 - Now.Second) * 1000)
@@ -184,7 +184,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J8_RecoveryWizardBringsBackTheFilesOfAFolderAndItsSubfolder()
+    Public Sub RecoveryWizardBringsBackTheFilesOfAFolderAndItsSubfolder()
         MakeAccount("ann", "server-pw")
         Dim sDocs As String = MakeFolder("docs", "a.txt", "sub/b.txt")
         SaveSettings({sDocs}, "ann", "server-pw", "secret-key")
